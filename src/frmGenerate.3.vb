@@ -165,8 +165,11 @@ Partial Public Class frmGenerate
             .ToolTipTitle = String.Empty
 
             .SetToolTip(btnCopy, "Copy the key in the text box to the clipboard.")
+            .SetToolTip(btnLicenseWrapper, GetGenerateWrapperButtonText())
 
         End With
+
+        lblMachineKeyHelp.Text = GetLockToUserMachineHelpText()
 
     End Sub
 
@@ -709,6 +712,7 @@ Partial Public Class frmGenerate
     Private Sub EnableUnlockComponents()
 
         chkFeature1.Checked = chkEnableUnlockComponents.Checked
+        pnlSubComponents.Enabled = chkEnableUnlockComponents.Checked
 
     End Sub
 

@@ -1,0 +1,54 @@
+Imports System.Reflection
+Imports GALMEZA.SerialKeyMaker.UI
+Imports GALMEZA.SerialKeyMaker.Utility.API.Extension
+Imports Microsoft.CodeAnalysis
+Imports Microsoft.CodeAnalysis.VisualBasic
+
+Public Class ShowCodeTests
+
+    ''' <summary>
+    ''' The VB sample, taken as frmLogExpanded shows it, compiles against the API library and
+    ''' reports its sample key as valid.
+    ''' </summary>
+    <Fact>
+    Public Sub TheVBSampleCodeChecksItsKeyAsValid()
+
+        Dim strFileCS As String = Nothing
+        Dim strFileVB As String = Nothing
+        Dim strCS As String = Nothing
+        Dim strVB As String = Nothing
+
+        Dim objWorker As New classUIWorkerObject(New GALMEZA.SerialKeyMaker.Utility.API.classLogging(IO.Path.GetTempFileName()), IO.Path.GetTempPath())
+        objWorker.GetCodeFile("sample ""private"" key {1}", strFileCS, strFileVB)
+
+        Dim frmCode As New frmLogExpanded(strFileCS, strFileVB)
+        WhileDialogs(Of frmLogExpanded)(Sub() frmCode.ShowDialog(),
+                                        Sub(f)
+                                            strCS = f.txtLogDetailCS.Text
+                                            strVB = f.txtLogDetailVB.Text
+                                            f.Close()
+                                        End Sub)
+        Assert.Contains("objWorker.GetValidatedKey(@""sample """"private"""" key {1}""", strCS)
+        Assert.Contains("IsCurrentlyValid", strVB)
+
+        Dim strApi As String = GetType(ExtensionWorkerObject).Assembly.Location
+        Dim strExe As String = IO.Path.Combine(IO.Path.GetDirectoryName(strApi), "SerialKeyMakerSample.exe")
+        Dim lstReferences As New List(Of MetadataReference)
+        For Each strAssembly As String In {GetType(Object).Assembly.Location, GetType(Microsoft.VisualBasic.Constants).Assembly.Location, GetType(Uri).Assembly.Location, strApi}
+            lstReferences.Add(MetadataReference.CreateFromFile(strAssembly))
+        Next
+        Dim objCompilation As VisualBasicCompilation = VisualBasicCompilation.Create("SerialKeyMakerSample",
+            {VisualBasicSyntaxTree.ParseText(strVB)}, lstReferences, New VisualBasicCompilationOptions(OutputKind.ConsoleApplication))
+        Dim objResult As Emit.EmitResult = objCompilation.Emit(strExe)
+        Assert.True(objResult.Success, String.Join(vbLf, objResult.Diagnostics))
+
+        Dim objStart As New ProcessStartInfo("mono", """" & strExe & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using objProcess As Process = Process.Start(objStart)
+            Dim strOutput As String = objProcess.StandardOutput.ReadToEnd()
+            objProcess.WaitForExit()
+            Assert.StartsWith("The key is valid.", strOutput)
+        End Using
+
+    End Sub
+
+End Class

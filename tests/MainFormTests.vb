@@ -169,6 +169,59 @@ Public Class MainFormTests
     End Sub
 
     ''' <summary>
+    ''' The Tools and Help menus: the log, its folder (explorer.exe stand-in), the last exported
+    ''' file, the Web.Config settings, and a purchase address Mono cannot open (the error form).
+    ''' </summary>
+    <Fact>
+    Public Sub ToolsAndHelpMenusOpenWhatTheySay()
+
+        Dim frmMain As frmGenerate = ShowMainForm()
+        Dim objUIWorker As New classUIWorkerObject(New classLogging(IO.Path.GetTempFileName()), IO.Path.GetTempPath())
+        Dim lstShown As New List(Of String)
+        Dim actLog As Action(Of frmLog) = Sub(f)
+                                              lstShown.Add(f.txtLogDetail.Text)
+                                              f.Close()
+                                          End Sub
+        Try
+            WhileDialogs(Of frmLog)(Sub() frmMain.OpenLogFileToolStripMenuItem.PerformClick(), actLog)
+            Assert.Contains("Serial Key Maker is starting.", lstShown(0))
+
+            Dim strStubLog As String = IO.Path.Combine(If(Environment.GetEnvironmentVariable("TMPDIR"), "/tmp"), "stub-open.log")
+            IO.File.Delete(strStubLog)
+            frmMain.ToolStripMenuItem3.PerformClick()
+            Dim dteUntil As Date = Now.AddSeconds(5)
+            Do Until IO.File.Exists(strStubLog) OrElse Now > dteUntil
+                Threading.Thread.Sleep(50)
+            Loop
+            Assert.StartsWith("explorer.exe ", IO.File.ReadAllText(strStubLog))
+
+            Dim strExported As String = IO.Path.GetTempFileName()
+            IO.File.WriteAllText(strExported, "KEY1|KEY2")
+            objUIWorker.SaveLastExportedFile(strExported)
+            WhileDialogs(Of frmLog)(Sub() frmMain.ToolStripMenuItem4.PerformClick(), actLog)
+            Assert.Equal("KEY1|KEY2", lstShown(1))
+            objUIWorker.SaveLastExportedFile(String.Empty)
+            frmMain.ToolStripMenuItem5.PerformClick()
+            Assert.Equal("There is no exported file to open.", frmMain.sbMain.Items(0).Text)
+
+            WhileDialogs(Of frmLog)(Sub() frmMain.GenerateWebConfigAppSettingsToolStripMenuItem.PerformClick(), actLog)
+            Assert.Contains("<add key=""SerialNumber"" value=", lstShown(2))
+
+            Dim strError As String = Nothing
+            WhileDialogs(Of ErrorForm)(Sub() frmMain.btnPurchase.PerformClick(),
+                                       Sub(f)
+                                           strError = f.lblSeverity.Text & ": " & f.txtMessage.Text
+                                           f.Close()
+                                       End Sub)
+            Assert.StartsWith("Error: ", strError)
+            Assert.Contains("buy_now.htm", strError)
+        Finally
+            frmMain.Close()
+        End Try
+
+    End Sub
+
+    ''' <summary>
     ''' Generating is gated by the program's own licence; this runs what the gate would let through:
     ''' the worker makes the keys, and KeysGenerated shows them.
     ''' </summary>
@@ -254,6 +307,43 @@ Public Class RegistrationTests
             Assert.False(objStored.IsCurrentlyValid)
         Finally
             frmRegister.Close()
+        End Try
+
+    End Sub
+
+End Class
+
+Public Class EncryptTextTests
+
+    ''' <summary>
+    ''' Text encrypted on one tab decrypts on the other with the same key only; the key and text
+    ''' are remembered for the next time the utility opens.
+    ''' </summary>
+    <Fact>
+    Public Sub EncryptDecryptAndRememberTheText()
+
+        Dim objLog As New classLogging(IO.Path.GetTempFileName())
+        Dim objUIWorker As New classUIWorkerObject(objLog, IO.Path.GetTempPath())
+        Dim frmFirst As New frmEncryptText(objLog, objUIWorker, NewWorker())
+        frmFirst.Show()
+        frmFirst.txtPrivateKeyEnc.Text = "salt one"
+        frmFirst.txtTextToEncryptEnc.Text = "hello world"
+        Dim strEncrypted As String = frmFirst.txtEncryptedTextEnc.Text
+        Assert.NotEqual(String.Empty, strEncrypted)
+
+        frmFirst.txtEncryptedTextDec.Text = strEncrypted
+        Assert.Equal("hello world", frmFirst.txtDecryptedText.Text)
+        frmFirst.txtPrivateKeyDec.Text = "salt two"
+        Assert.Equal("<invalid encrypted text>", frmFirst.txtDecryptedText.Text)
+        frmFirst.OK_Button.PerformClick()
+
+        Dim frmSecond As New frmEncryptText(objLog, objUIWorker, NewWorker())
+        frmSecond.Show()
+        Try
+            Assert.Equal("salt two", frmSecond.txtPrivateKeyEnc.Text)
+            Assert.Equal("hello world", frmSecond.txtTextToEncryptEnc.Text)
+        Finally
+            frmSecond.Close()
         End Try
 
     End Sub

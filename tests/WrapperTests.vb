@@ -43,19 +43,13 @@ Public Class WrapperTests
         Try
             ' A key that does not validate: the key prompt waits, and the file is not run.
             StoreKey(strRegistryFolder, "AAAAA-BBBBB-CCCCC-DDDDD")
-            Using objProcess As Process = StartWrapped(strWrapped)
-                Dim blnExited As Boolean = objProcess.WaitForExit(8000)
-                If Not blnExited Then objProcess.Kill()
-                Assert.False(blnExited)
-            End Using
+            Assert.False(RunWrapped(strWrapped, 8000))
             Assert.False(IO.File.Exists(strMarker))
 
             ' A key made with the same private key: the file runs and its written copy is removed.
             Dim objKeySettings As New PGNewKeyProperties With {.PrivateKey = mc_strPrivateKey, .UnlimitedDaysValid = True, .DaysValid = -1}
             StoreKey(strRegistryFolder, CStr(objWorker.InternalGenerateKey(objKeySettings, "")(0)))
-            Using objProcess As Process = StartWrapped(strWrapped)
-                Assert.True(objProcess.WaitForExit(60000))
-            End Using
+            Assert.True(RunWrapped(strWrapped, 60000))
             Dim strWrittenCopy As String = IO.File.ReadAllText(strMarker)
             Assert.EndsWith("_marker.exe", strWrittenCopy)
             Assert.False(IO.File.Exists(strWrittenCopy))
@@ -110,11 +104,16 @@ Public Class WrapperTests
         End Using
     End Sub
 
-    Private Function StartWrapped(ByVal p_strWrapped As String) As Process
+    ''' <summary>Runs the wrapped .exe under Mono in its folder: True when it ends in time, else it is killed.</summary>
+    Private Function RunWrapped(ByVal p_strWrapped As String, ByVal p_intMilliseconds As Integer) As Boolean
         Dim objStart As New ProcessStartInfo("mono", """" & p_strWrapped & """") With {
             .UseShellExecute = False,
             .WorkingDirectory = IO.Path.GetDirectoryName(p_strWrapped)}
-        Return Process.Start(objStart)
+        Using objProcess As Process = Process.Start(objStart)
+            If objProcess.WaitForExit(p_intMilliseconds) Then Return True
+            objProcess.Kill()
+            Return False
+        End Using
     End Function
 
     Private Sub CompileMarkerProgram(ByVal p_strPath As String)

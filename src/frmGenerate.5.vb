@@ -380,9 +380,9 @@ Partial Public Class frmGenerate
         UpdateFormText()
 
         ' The most days for a limited key, per GetNrDaysHelpText.
-        If objKey.IsCurrentlyValid AndAlso Not objKey.Expires AndAlso objKey.Feature3 Then
+        If blnRegistered AndAlso objKey.Feature3 Then
             numMaximum.Maximum = 900
-        ElseIf objKey.IsCurrentlyValid AndAlso Not objKey.Expires AndAlso objKey.Feature2 Then
+        ElseIf blnRegistered AndAlso objKey.Feature2 Then
             numMaximum.Maximum = 360
         Else
             numMaximum.Maximum = 14

@@ -11,6 +11,7 @@ Partial Public Class frmGenerate
     Private Sub frmGenerate_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         LoadForm()
+        ToggleEnabledMaximumControls()
 
     End Sub
 
@@ -486,6 +487,7 @@ Partial Public Class frmGenerate
         If m_frmLicenseWrapper IsNot Nothing AndAlso m_frmLicenseWrapper.IsDisposed Then
             FormLicenseWrapper = Nothing
         End If
+        FormLicenseWrapper.txtPrivateKey.Text = txtPrivateKey.Text
         FormLicenseWrapper.Show()
 
     End Sub

@@ -64,7 +64,13 @@ Public Class MainFormTests
         Dim intNags As Integer = 0
         Dim strTitle As String = Nothing
         Dim blnOffersToBuy As Boolean = False
+        Dim blnDaysCanBeSet As Boolean = False
         Dim tmr As New Timer With {.Interval = 200}
+
+        ' "Limited Key" (by days) is the saved option, as on a first run.
+        Dim objUIWorker As New classUIWorkerObject(New classLogging(IO.Path.GetTempFileName()), IO.Path.GetTempPath())
+        objUIWorker.SaveOptUnLimitedState(False)
+        objUIWorker.SaveOptLimited_DatePickerState(False)
 
         AddHandler tmr.Tick, Sub()
                                  Dim frmNagOpen As frmNag = Application.OpenForms.OfType(Of frmNag)().FirstOrDefault(Function(f) f.Visible)
@@ -75,6 +81,7 @@ Public Class MainFormTests
                                  ElseIf frmMain IsNot Nothing AndAlso intNags = 1 AndAlso strTitle Is Nothing Then
                                      strTitle = frmMain.Text
                                      blnOffersToBuy = frmMain.btnRegister.Visible AndAlso frmMain.btnPurchase.Visible
+                                     blnDaysCanBeSet = frmMain.optLimited.Checked AndAlso frmMain.numMaximum.Enabled
                                      ' Generating is gated: an unregistered copy gets the nag instead.
                                      frmMain.BeginInvoke(New Action(AddressOf frmMain.btnGenerate.PerformClick))
                                  ElseIf frmMain IsNot Nothing AndAlso intNags = 2 Then
@@ -89,6 +96,7 @@ Public Class MainFormTests
         Assert.Equal(2, intNags)
         Assert.Equal("Serial Key Maker - DEMO Expired.", strTitle)
         Assert.True(blnOffersToBuy)
+        Assert.True(blnDaysCanBeSet)
 
     End Sub
 

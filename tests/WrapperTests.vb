@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports Microsoft.CodeAnalysis
 Imports Microsoft.CodeAnalysis.VisualBasic
 Imports Microsoft.Win32
@@ -27,7 +28,14 @@ Public Class WrapperTests
         ' The wrapped file: a program that leaves a mark naming its own (written out) path.
         CompileMarkerProgram(strApp)
 
-        Dim frm As frmWrapper = NewWrapperForm(objWorker)
+        ' Opened from the main form (OpenLicenseWrapper, behind the program's gate) after a private key is typed there;
+        ' no key is saved, as on a first run.
+        objWorker.SaveHashedKey(String.Empty)
+        Dim frmMain As frmGenerate = ShowMainForm()
+        frmMain.txtPrivateKey.Text = mc_strPrivateKey
+        GetType(frmGenerate).GetMethod("OpenLicenseWrapper", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frmMain, Nothing)
+        Dim frm As frmWrapper = frmMain.FormLicenseWrapper
+        Assert.Equal(mc_strPrivateKey, frm.txtPrivateKey.Text)
         AddHandler frm.Wrap_Application_Success, Sub(p_strName, p_strPath) strSaved = p_strPath
         frm.txtFilePath.Text = strApp
         WhileDialogs(Of frmAdvancedWrapperOptions)(Sub() frm.btnAdvancedOptions.PerformClick(),
@@ -37,7 +45,7 @@ Public Class WrapperTests
                                                    End Sub)
         frm.SaveFilePath = strWrapped
         frm.btnWrap.PerformClick()
-        frm.Close()
+        frmMain.Close()
         Assert.Equal(strWrapped, strSaved)
 
         Try

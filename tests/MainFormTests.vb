@@ -52,6 +52,12 @@ Friend Module UiDriver
 
     End Function
 
+    Friend Function NewUIWorker() As classUIWorkerObject
+
+        Return New classUIWorkerObject(New classLogging(IO.Path.Combine(IO.Path.GetTempPath(), "skm-tests.log")), IO.Path.GetTempPath())
+
+    End Function
+
 End Module
 
 Public Class MainFormTests
@@ -68,7 +74,7 @@ Public Class MainFormTests
         Dim tmr As New Timer With {.Interval = 200}
 
         ' "Limited Key" (by days) is the saved option, as on a first run.
-        Dim objUIWorker As New classUIWorkerObject(New classLogging(IO.Path.GetTempFileName()), IO.Path.GetTempPath())
+        Dim objUIWorker As classUIWorkerObject = NewUIWorker()
         objUIWorker.SaveOptUnLimitedState(False)
         objUIWorker.SaveOptLimited_DatePickerState(False)
 
@@ -184,7 +190,7 @@ Public Class MainFormTests
     Public Sub ToolsAndHelpMenusOpenWhatTheySay()
 
         Dim frmMain As frmGenerate = ShowMainForm()
-        Dim objUIWorker As New classUIWorkerObject(New classLogging(IO.Path.GetTempFileName()), IO.Path.GetTempPath())
+        Dim objUIWorker As classUIWorkerObject = NewUIWorker()
         Dim lstShown As New List(Of String)
         Dim actLog As Action(Of frmLog) = Sub(f)
                                               lstShown.Add(f.txtLogDetail.Text)

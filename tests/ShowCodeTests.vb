@@ -18,7 +18,7 @@ Public Class ShowCodeTests
         Dim strCS As String = Nothing
         Dim strVB As String = Nothing
 
-        Dim objWorker As New classUIWorkerObject(New GALMEZA.SerialKeyMaker.Utility.API.classLogging(IO.Path.GetTempFileName()), IO.Path.GetTempPath())
+        Dim objWorker As classUIWorkerObject = NewUIWorker()
         objWorker.GetCodeFile("sample ""private"" key {1}", strFileCS, strFileVB)
 
         Dim frmCode As New frmLogExpanded(strFileCS, strFileVB)

@@ -99,7 +99,7 @@ Public Class WrapperTests
     End Function
 
     Private Function NewWrapperForm(ByVal p_objWorker As ExtensionWorkerObject) As frmWrapper
-        Dim frm As New frmWrapper(p_objWorker, New classUIWorkerObject(New classLogging(IO.Path.Combine(IO.Path.GetTempPath(), "skm-tests.log")), IO.Path.GetTempPath()), mc_strPrivateKey)
+        Dim frm As New frmWrapper(p_objWorker, NewUIWorker(), mc_strPrivateKey)
         frm.Show()
         Return frm
     End Function

@@ -262,8 +262,11 @@ Public Class ErrorForm
         strBodyPortion.AppendLine(Uri.EscapeDataString(Me.txtMessage.Text))
         strBodyPortion.AppendLine("%0A=========================================================%0A")
 
-        'Start the email process with any predefined email software
-        System.Diagnostics.Process.Start("mailto:support@vendor.example" & strTopPortion.ToString & strBodyPortion.ToString)
+        'Start the email process with any predefined email software; with none, the email is skipped
+        Try
+            System.Diagnostics.Process.Start("mailto:support@vendor.example" & strTopPortion.ToString & strBodyPortion.ToString)
+        Catch ex As Exception
+        End Try
     End Sub
 
     ''' <summary>
@@ -271,7 +274,11 @@ Public Class ErrorForm
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub OpenWebsite()
-        System.Diagnostics.Process.Start(cstr_WEB_PAGE)
+        ' With no browser to open it, the link does nothing.
+        Try
+            System.Diagnostics.Process.Start(cstr_WEB_PAGE)
+        Catch ex As Exception
+        End Try
     End Sub
 
 #End Region

@@ -229,6 +229,15 @@ Public Class MainFormTests
                                        End Sub)
             Assert.StartsWith("Error: ", strError)
             Assert.Contains("buy_now.htm", strError)
+
+            ' The error form's links, with no mail program or browser to open them: the form stays.
+            Dim frmError As New ErrorForm("Disk full", "Problem...", 0, 42)
+            frmError.Show()
+            For Each lnkLink As LinkLabel In {frmError.lnkEmail, frmError.lnkWebsite}
+                GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(lnkLink, New Object() {New LinkLabelLinkClickedEventArgs(lnkLink.Links(0))})
+            Next
+            Assert.True(frmError.Visible)
+            frmError.Close()
         Finally
             frmMain.Close()
         End Try

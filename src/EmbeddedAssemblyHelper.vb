@@ -140,6 +140,8 @@ Public Class EmbeddedAssemblyHelper
             ' is handed to the resolver.
             Return Nothing
 
+        Finally
+            If strmImage IsNot Nothing Then strmImage.Close()
         End Try
 
     End Function
@@ -147,7 +149,6 @@ Public Class EmbeddedAssemblyHelper
     ''' <summary>
     ''' A bare ".dll" or ".exe" is rejected because it would match every resource with that
     ''' extension. Option Compare Text makes that test case-insensitive, so ".DLL" is rejected too.
-    ''' DLLName_Get yields ".dll" for a name that starts with a dot.
     ''' </summary>
     Private Shared Function EmbeddedResourceName_Get(ByVal p_strAssemblyName As String,
                                                      ByVal p_asmExecutingAssembly As Assembly) As String
@@ -175,8 +176,8 @@ Public Class EmbeddedAssemblyHelper
     End Function
 
     ''' <summary>
-    ''' Takes the part of the name before the first . and
-    ''' appends .dll to it
+    ''' Takes the simple name out of the assembly's display name
+    ''' (without version, culture or key) and appends .dll to it
     ''' </summary>
     ''' <param name="p_strWholeDLLName"></param>
     ''' <returns>String</returns>
@@ -185,7 +186,7 @@ Public Class EmbeddedAssemblyHelper
         Dim strDLLName As String = String.Empty
         Try
             If Not String.IsNullOrEmpty(p_strWholeDLLName) Then
-                strDLLName = p_strWholeDLLName.Substring(0, p_strWholeDLLName.IndexOf("."))
+                strDLLName = New AssemblyName(p_strWholeDLLName).Name
                 strDLLName = strDLLName & ".dll"
             End If
             Return strDLLName
@@ -264,6 +265,7 @@ Public Class EmbeddedAssemblyHelper
             Try
                 ' Close runs even when Write throws. Its own failure is ignored so that the return
                 ' value set above is kept.
+                If strmImage IsNot Nothing Then strmImage.Close()
                 If f IsNot Nothing Then f.Close()
             Catch exi As Exception
 

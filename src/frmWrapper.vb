@@ -168,8 +168,8 @@ Public Class frmWrapper
             Dim strFileName As String = IO.Path.GetFileName(p_strFilePath)
             Dim asmApi As Reflection.Assembly = GetType(ExtensionWorkerObject).Assembly
             ' EmbeddedAssemblyHelper resolves an assembly from the resource whose name contains
-            ' the part of its name before the first "." plus ".dll" ("GALMEZA.dll").
-            Dim strApiResource As String = asmApi.GetName().Name.Split("."c)(0) & ".dll"
+            ' its simple name plus ".dll" ("GALMEZA.SerialKeyMaker.Utility.API.dll").
+            Dim strApiResource As String = asmApi.GetName().Name & ".dll"
             Dim strSettingsKey As String = Guid.NewGuid().ToString("N")
             Dim bytSettings As Byte() = System.Text.Encoding.UTF8.GetBytes(New classLicense().EncryptMD5(SettingsText(strFileName), strSettingsKey))
 

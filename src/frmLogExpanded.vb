@@ -265,6 +265,11 @@ Public Class frmLogExpanded
 
         Catch ex As Exception
             'problem
+            ' A writer whose Write failed is still open; its own failure to close is ignored.
+            Try
+                If l_srwWriter IsNot Nothing Then l_srwWriter.Close()
+            Catch exClose As Exception
+            End Try
             MessageBox.Show("There was a problem opening up the file in Notepad.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
@@ -293,8 +298,8 @@ Public Class frmLogExpanded
                 l_strCode = "Path to Code file is empty."
             End If
 
-            'add it to the textbox
-            txtLogDetailCS.Rtf = l_strCode
+            'add it to the textbox (the messages above are plain text, not RTF)
+            If File.Exists(m_strFilePathCS) Then txtLogDetailCS.Rtf = l_strCode Else txtLogDetailCS.Text = l_strCode
 
 
             'VB
@@ -309,11 +314,12 @@ Public Class frmLogExpanded
             End If
 
             'add it to the textbox
-            txtLogDetailVB.Rtf = l_strCode
+            If File.Exists(m_strFilePathVB) Then txtLogDetailVB.Rtf = l_strCode Else txtLogDetailVB.Text = l_strCode
 
 
         Catch ex As Exception
             l_strCode = "An error occurred reading the file." & ControlChars.NewLine & ex.ToString
+            MessageBox.Show(l_strCode, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub

@@ -31,6 +31,18 @@ Public Class ShowCodeTests
         Assert.Contains("objWorker.GetValidatedKey(@""sample """"private"""" key {1}""", strCS)
         Assert.Contains("IsCurrentlyValid", strVB)
 
+        ' A code file that cannot be read: the error is shown, not just empty tabs.
+        Dim lstMessages As New List(Of String)
+        Dim frmLocked As New frmLogExpanded(strFileCS, strFileVB)
+        Using fsLocked As New IO.FileStream(strFileCS, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+            WhileDialogs(Of Form)(Sub() frmLocked.ShowDialog(),
+                                  Sub(f)
+                                      If TypeOf f IsNot frmLogExpanded Then lstMessages.Add(f.Text)
+                                      f.Close()
+                                  End Sub)
+        End Using
+        Assert.Equal({"Error"}, lstMessages)
+
         Dim strApi As String = GetType(ExtensionWorkerObject).Assembly.Location
         Dim strExe As String = IO.Path.Combine(IO.Path.GetDirectoryName(strApi), "SerialKeyMakerSample.exe")
         Dim lstReferences As New List(Of MetadataReference)

@@ -288,6 +288,12 @@ Public Class classUIWorkerObject
             ' one.
             m_objLogging.LogRuntimeError(ex.Source, ex.Message, ex.StackTrace)
 
+        Finally
+            ' A writer whose Write failed is still open; its own failure to close is ignored.
+            Try
+                If objFileWriter IsNot Nothing Then objFileWriter.Close()
+            Catch exClose As Exception
+            End Try
         End Try
 
     End Sub
@@ -313,7 +319,7 @@ Public Class classUIWorkerObject
             ' The placeholder text keeps the generated template readable when a key cannot be
             ' built from the given private key.
             strGeneratedKey = "[Your Generated License Key Would Go Here]"
-            m_objLogging.LogRuntimeError(ex.Source, ex.Message, ex.Source)
+            m_objLogging.LogRuntimeError(ex.Source, ex.Message, ex.StackTrace)
 
         End Try
 
@@ -798,12 +804,12 @@ Public Class classUIWorkerObject
             ' Nothing or an empty string comes back unchanged, with no vbCrLf added.
             If Not String.IsNullOrEmpty(p_strEntireText) Then
                 'Split the entire text into single lines.
-                arrLines = p_strEntireText.Split(vbCrLf.ToCharArray())
+                arrLines = p_strEntireText.Split({vbCrLf, vbLf, vbCr}, StringSplitOptions.None)
 
                 'Cycle through for each split.
                 For Each strSingleLine In arrLines
-                    ' Split treats CR and LF as separate separators, so "ab" & vbCrLf & "cd"
-                    ' gives "ab", "", "cd". Each entry is re-joined with vbCrLf, and the
+                    ' A CR LF pair, a lone LF and a lone CR each end one line, so "ab" & vbCrLf
+                    ' & "cd" gives "ab", "cd". Each entry is re-joined with vbCrLf, and the
                     ' result always ends with one.
                     strReturn += SplitLine(strSingleLine, p_intMaxWitdth) + vbCrLf
                 Next
@@ -835,10 +841,11 @@ Public Class classUIWorkerObject
 
             'Anything over the maximum length, split.
             If String.IsNullOrEmpty(p_strText) = False AndAlso p_strText.Length > p_intMaxWitdth Then
-                ' Worked example at width 10 with "the quick brown fox": the first 10
-                ' characters are "the quick ", the last space is at 9, so "the quick" is
-                ' emitted and the rest becomes "brown fox".
-                strText1 = p_strText.Substring(0, p_intMaxWitdth)
+                ' Worked example at width 10 with "the quick brown fox": the first 11
+                ' characters are "the quick b", the last space is at 9, so "the quick" is
+                ' emitted and the rest becomes "brown fox". The character just past the width
+                ' is taken in, so a space there still breaks the line at the full width.
+                strText1 = p_strText.Substring(0, p_intMaxWitdth + 1)
 
                 'Go back and find the last space character and split to avoid splitting words.
                 strText1 = strText1.Substring(0, strText1.LastIndexOf(" "))
@@ -855,9 +862,9 @@ Public Class classUIWorkerObject
                 strReturn = p_strText
             End If
         Catch ex As Exception
-            ' If the first p_intMaxWitdth characters hold no space, LastIndexOf gives -1 and
-            ' Substring throws, so this line and its rest come back unwrapped. A zero or
-            ' negative width ends the same way.
+            ' If the first p_intMaxWitdth + 1 characters hold no space, LastIndexOf gives -1
+            ' and Substring throws, so this line and its rest come back unwrapped. A negative
+            ' width ends the same way.
             strReturn = p_strText
         End Try
 

@@ -173,6 +173,10 @@ Public Class MainFormTests
             Assert.False(frmMain.lblHelp_PrivateKey.Visible)
             frmMain.mnuItemShowHelpTips.Checked = True
             Assert.True(frmMain.lblHelp_PrivateKey.Visible)
+            ' The help text keeps its paragraphs, wrapped, with no blank line between them.
+            Dim strHelp As String = CStr(GetType(frmGenerate).GetMethod("GetPrivateKeyHelpText", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frmMain, Nothing))
+            Assert.Contains("application." & vbCrLf & "You should", strHelp)
+            Assert.DoesNotContain(vbCrLf & vbCrLf, strHelp)
 
             frmMain.txtValidate.Text = String.Empty
             Assert.False(frmMain.btnValidate.Enabled)

@@ -309,10 +309,10 @@ Partial Public Class frmEncryptText
 
 		' Clipboard.SetText throws on an empty string, so empty input only shows a status message.
 		If Not String.IsNullOrEmpty(p_strText) Then
-			' The clipboard receives the text with line breaks replaced by "|", not the original
-			' lines.
+			' The clipboard receives the text as it is; the status line shows it with line breaks
+			' replaced by "|".
 			strTextToCopy = p_strText.Replace(Environment.NewLine(), "|")
-			Clipboard.SetText(strTextToCopy)
+			Clipboard.SetText(p_strText)
 
 			If Not String.IsNullOrEmpty(p_strText) Then
 				' Status text over 45 characters becomes 42 characters plus "...", so it never

@@ -23,6 +23,7 @@ Partial Public Class frmGenerate
 
         Dim frm As New frmValidateKey(p_objValidatedKey)
         frm.ShowDialog()
+        frm.Dispose()
 
     End Sub
 

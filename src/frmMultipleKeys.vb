@@ -240,6 +240,7 @@ Public Class frmMultipleKeys
             Dim frmTempLog As New frmLog(strExportedFile)
             frmTempLog.Text = "Last Exported Log File: " & strExportedFile
             frmTempLog.ShowDialog()
+            frmTempLog.Dispose()
         Else
             UpdateFormStatus("Exported file not found.")
         End If
@@ -312,6 +313,7 @@ Public Class frmMultipleKeys
     Private Sub DisplayKeyMessageState(ByVal p_objValidatedKey As Utility.API.ValidatedKey)
         Dim frmTemp As New frmValidateKey(p_objValidatedKey)
         frmTemp.ShowDialog()
+        frmTemp.Dispose()
     End Sub
 
     Private Sub lstMultipleKeys_ValueMemberChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstMultipleKeys.ValueMemberChanged

@@ -66,6 +66,7 @@ Module modMain
             p_strError = String.Empty
             Dim frmOutput As New frmLog(strFileName)
             frmOutput.ShowDialog()
+            frmOutput.Dispose()
         End If
 
     End Sub

@@ -1,4 +1,4 @@
-' The hidden value that Reverse stands for (frmGenerate.2 NonPublicHex) is not part of this source.
+' The hidden value that Reverse stands for (frmGenerate NonPublicHex) is not part of this source.
 ' Nothing here decodes or holds it: Reverse returns String.Empty.
 
 Namespace GALMEZA.SerialKeyMaker.Utility.API.Extension

@@ -962,7 +962,7 @@ Partial Class frmGenerate
         '
         'tmrDemo
         '
-        Me.tmrDemo.Interval = mc_MaxNumberofKeys
+        Me.tmrDemo.Interval = 1000
         '
         'tmrShowDemo
         '
@@ -970,7 +970,7 @@ Partial Class frmGenerate
         '
         'tmrCheckClipboard
         '
-        Me.tmrCheckClipboard.Interval = mc_MaxNumberofKeys
+        Me.tmrCheckClipboard.Interval = 1000
         '
         'btnLicenseWrapper
         '

@@ -430,7 +430,7 @@ Partial Public Class frmGenerate
 
         EnableFeaturesBasedOnKey()
 
-        tmrCheckClipboard.Interval = mc_MaxNumberofKeys
+        tmrCheckClipboard.Interval = 1000
         tmrCheckClipboard.Start()
 
         m_blnIsLoading = False

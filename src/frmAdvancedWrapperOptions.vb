@@ -20,14 +20,14 @@ Public Class frmAdvancedWrapperOptions
     ''' designer. The settings and worker objects are used in Load, in OK and by every help text, so
     ''' they must not be Nothing.
     ''' </summary>
-    Public Sub New(ByVal p_strFilePath As String, ByVal p_objWrapperSettings As WrapperSettings, ByVal p_objUInWorkerObject As classUIWorkerObject)
+    Public Sub New(ByVal p_strFilePath As String, ByVal p_objWrapperSettings As WrapperSettings, ByVal p_objUIWorkerObject As classUIWorkerObject)
         ' This call is required by the designer.
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
         m_strFilePath = p_strFilePath
         m_objWrapperSettings = p_objWrapperSettings
-        m_objUIWorkerObject = p_objUInWorkerObject
+        m_objUIWorkerObject = p_objUIWorkerObject
 
     End Sub
 
@@ -88,7 +88,7 @@ Public Class frmAdvancedWrapperOptions
     End Sub
 
     ''CONTROL SPECIFIC 
-    Private Sub lblHelp_SelectFile_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblHelp_RegistryPath.MouseHover, lblHelp_TextBoxFormat.MouseHover, lblHelp_BuyNowURL.MouseHover, lblHelp_SupportEmail.MouseHover, lblHelp_WebPageURL.MouseHover, lblHelp_AlwaysDelete.MouseHover, lblHelp_UseHKLM.MouseHover
+    Private Sub lblHelp_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblHelp_RegistryPath.MouseHover, lblHelp_TextBoxFormat.MouseHover, lblHelp_BuyNowURL.MouseHover, lblHelp_SupportEmail.MouseHover, lblHelp_WebPageURL.MouseHover, lblHelp_AlwaysDelete.MouseHover, lblHelp_UseHKLM.MouseHover
 
         Dim ctlControl As Control = Nothing
         Dim strHelpTitle As String = String.Empty
@@ -142,7 +142,7 @@ Public Class frmAdvancedWrapperOptions
     ''' The tooltip is hidden and its title and icon cleared, so the next label starts from a clean
     ''' state. IsBalloon is set back to False before every show.
     ''' </summary>
-    Private Sub lblHelp_SelectFile_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblHelp_RegistryPath.MouseLeave, lblHelp_TextBoxFormat.MouseLeave, lblHelp_BuyNowURL.MouseLeave, lblHelp_SupportEmail.MouseLeave, lblHelp_WebPageURL.MouseLeave, lblHelp_AlwaysDelete.MouseLeave, lblHelp_UseHKLM.MouseLeave
+    Private Sub lblHelp_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblHelp_RegistryPath.MouseLeave, lblHelp_TextBoxFormat.MouseLeave, lblHelp_BuyNowURL.MouseLeave, lblHelp_SupportEmail.MouseLeave, lblHelp_WebPageURL.MouseLeave, lblHelp_AlwaysDelete.MouseLeave, lblHelp_UseHKLM.MouseLeave
 
         Dim ctlControl As Control = Nothing
 

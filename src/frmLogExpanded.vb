@@ -191,7 +191,7 @@ Public Class frmLogExpanded
         End Try
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopy.Click
+    Private Sub btnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopy.Click
         CopyAllText()
     End Sub
 
@@ -207,13 +207,13 @@ Public Class frmLogExpanded
         SelectAllText()
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFolder.Click
+    Private Sub btnFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFolder.Click
         ' The folder always comes from the C# file path, whichever tab is selected.
         OpenLogFolder(Me.m_strFilePathCS)
     End Sub
 
 
-    Private Sub frmLog_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmLogExpanded_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.LoadForm()
     End Sub
 
@@ -326,7 +326,7 @@ Public Class frmLogExpanded
 
 #End Region
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNotepad.Click
+    Private Sub btnNotepad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNotepad.Click
 
         If Me.tcCode.SelectedIndex = 0 Then
             OpenInNotepad(Me.txtLogDetailCS.Text)

@@ -253,7 +253,7 @@ Public Class classUIWorkerObject
     Friend Sub GetCodeFile(ByVal p_strPrivateKey As String, ByRef p_strFileNameCS As String, ByRef p_strFileNameVB As String)
         Dim objCodeTemplate As GeneratedCodeTemplate
         Dim strGeneratedKey As String = String.Empty
-        Dim strPrivateKey As String = String.Empty
+        Dim strAnotherGeneratedKey As String = String.Empty
         Dim objFileWriter As StreamWriter = Nothing
 
         Try
@@ -265,10 +265,10 @@ Public Class classUIWorkerObject
 
             'Generate a valid demo key to fill into the generated example code.
             strGeneratedKey = GetGeneratedKey(p_strPrivateKey, 1)
-            strPrivateKey = GetGeneratedKey(p_strPrivateKey, 0)
+            strAnotherGeneratedKey = GetGeneratedKey(p_strPrivateKey, 0)
 
             'Get the code template structure.
-            objCodeTemplate = New GeneratedCodeTemplate(p_strPrivateKey, strPrivateKey, strGeneratedKey)
+            objCodeTemplate = New GeneratedCodeTemplate(p_strPrivateKey, strAnotherGeneratedKey, strGeneratedKey)
 
             'Write the sample code files out.
             'C# CODE Creation:
@@ -306,14 +306,14 @@ Public Class classUIWorkerObject
     Private Function GetGeneratedKey(ByVal p_strPrivateKey As String, _
         ByVal p_intOption As Integer) As String
         Dim strGeneratedKey As String = String.Empty
-        Dim objGeneratedKey As Utility.API.classLicense
+        Dim objLicense As Utility.API.classLicense
 
         Try
-            objGeneratedKey = New Utility.API.classLicense(p_strPrivateKey, m_objLogging)
+            objLicense = New Utility.API.classLicense(p_strPrivateKey, m_objLogging)
 
             ' The arguments 14 and FeaturesUnlocked.Op2 fix what every sample key holds;
             ' changing them changes the key embedded in both sample files.
-            strGeneratedKey = objGeneratedKey.MakeDemoKey(p_strPrivateKey, 14, FeaturesUnlocked.Op2)
+            strGeneratedKey = objLicense.MakeDemoKey(p_strPrivateKey, 14, FeaturesUnlocked.Op2)
 
         Catch ex As Exception
             ' The placeholder text keeps the generated template readable when a key cannot be
@@ -833,9 +833,9 @@ Public Class classUIWorkerObject
     ''' joined with vbCrLf, with no trailing vbCrLf.
     ''' </summary>
     Private Function SplitLine(ByVal p_strText As String, ByVal p_intMaxWitdth As Integer) As String
-        Dim strText1 As String = String.Empty
+        Dim strLine As String = String.Empty
         Dim strReturn As String = String.Empty
-        Dim strText3 As String = String.Empty
+        Dim strRest As String = String.Empty
 
         Try
 
@@ -845,18 +845,18 @@ Public Class classUIWorkerObject
                 ' characters are "the quick b", the last space is at 9, so "the quick" is
                 ' emitted and the rest becomes "brown fox". The character just past the width
                 ' is taken in, so a space there still breaks the line at the full width.
-                strText1 = p_strText.Substring(0, p_intMaxWitdth + 1)
+                strLine = p_strText.Substring(0, p_intMaxWitdth + 1)
 
                 'Go back and find the last space character and split to avoid splitting words.
-                strText1 = strText1.Substring(0, strText1.LastIndexOf(" "))
+                strLine = strLine.Substring(0, strLine.LastIndexOf(" "))
 
-                strReturn = strText1 + vbCrLf
+                strReturn = strLine + vbCrLf
                 ' The + 1 skips the space at the break, so the next line does not start with
                 ' it.
-                strText3 = p_strText.Substring(strText1.Length + 1)
+                strRest = p_strText.Substring(strLine.Length + 1)
 
                 'Recursive call with the split off section of the string.
-                strReturn += SplitLine(strText3, p_intMaxWitdth)
+                strReturn += SplitLine(strRest, p_intMaxWitdth)
             Else
                 ' Lines at or under the width, and Nothing or empty, pass through as they are.
                 strReturn = p_strText

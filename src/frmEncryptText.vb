@@ -249,22 +249,22 @@ Partial Public Class frmEncryptText
 	Private Sub LoadToolTips_Dec()
 
 		Dim objToolTip As ToolTip
-		Dim strEncryptedText As String = String.Empty
+		Dim strDecryptedText As String = String.Empty
 		Dim strEncryptedTextForBtnClearencryptedTextValue As String = String.Empty
 
 		If txtDecryptedText.Text.Length > 0 Then
-			strEncryptedText = txtDecryptedText.Text
+			strDecryptedText = txtDecryptedText.Text
 		Else
-			strEncryptedText = "the encrypted text"
+			strDecryptedText = "the encrypted text"
 		End If
 
 		' This keeps multi-line text on one line in the tooltip.
-		strEncryptedText = strEncryptedText.Replace(Environment.NewLine(), "|")
+		strDecryptedText = strDecryptedText.Replace(Environment.NewLine(), "|")
 
 		' Text over 45 characters is cut to 32 characters plus "...". For example, 50 characters
 		' show as 35, while 45 or fewer show whole.
-		If strEncryptedText.Length > 45 Then
-			strEncryptedText = strEncryptedText.Substring(0, 32) + "..."
+		If strDecryptedText.Length > 45 Then
+			strDecryptedText = strDecryptedText.Substring(0, 32) + "..."
 		End If
 
 		objToolTip = tpMain
@@ -273,7 +273,7 @@ Partial Public Class frmEncryptText
 			.ToolTipIcon = ToolTipIcon.None
 			.ToolTipTitle = String.Empty
 
-			.SetToolTip(Me.btnCopyDec, "Copy " + strEncryptedText + " to the clipboard.")
+			.SetToolTip(Me.btnCopyDec, "Copy " + strDecryptedText + " to the clipboard.")
 
 		End With
 		objToolTip = Nothing

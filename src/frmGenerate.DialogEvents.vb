@@ -91,8 +91,8 @@ Partial Public Class frmGenerate
 
         Try
 
-            Dim frmMultipleKeys As frmMultipleKeys
-            Dim failedToGenerateTest As String = String.Empty
+            Dim frmKeys As frmMultipleKeys
+            Dim strKeyLabel As String = String.Empty
             Dim intMachineKey As Integer
             Dim strKey As String
 
@@ -102,16 +102,16 @@ Partial Public Class frmGenerate
                 If p_alKeys.Count = 1 Then
                     Me.txtValidate.Text = CStr(p_alKeys.Item(0))
 
-                    failedToGenerateTest = Me.txtValidate.Text
+                    strKeyLabel = Me.txtValidate.Text
 
                     ' Keys over 25 characters are cut to their first 23 plus "...", so a
                     ' 30-character key shows as 26 characters in the tooltips.
-                    If failedToGenerateTest.Length > 25 Then
-                        failedToGenerateTest = failedToGenerateTest.Substring(0, 23) & "..."
+                    If strKeyLabel.Length > 25 Then
+                        strKeyLabel = strKeyLabel.Substring(0, 23) & "..."
                     End If
 
-                    Me.tpMain.SetToolTip(Me.btnCopy, "Copy " & failedToGenerateTest & " to the clipboard.")
-                    Me.tpMain.SetToolTip(Me.btnValidate, "Validate that " & failedToGenerateTest & " is a valid key.")
+                    Me.tpMain.SetToolTip(Me.btnCopy, "Copy " & strKeyLabel & " to the clipboard.")
+                    Me.tpMain.SetToolTip(Me.btnValidate, "Validate that " & strKeyLabel & " is a valid key.")
                 Else
                     ' The machine key is passed to the multiple-keys window only when the box is
                     ' checked. Otherwise 0 is passed.
@@ -122,18 +122,18 @@ Partial Public Class frmGenerate
                     End If
                     ' The window gets the current private key text and the shared worker and log
                     ' objects, so later actions there use the same settings.
-                    frmMultipleKeys = New frmMultipleKeys(m_objUIWorkerObject, m_objExtensionWorkerObject, txtPrivateKey.Text, m_objLogObject, intMachineKey)
-                    frmMultipleKeys.lstMultipleKeys.Items.Clear()
+                    frmKeys = New frmMultipleKeys(m_objUIWorkerObject, m_objExtensionWorkerObject, txtPrivateKey.Text, m_objLogObject, intMachineKey)
+                    frmKeys.lstMultipleKeys.Items.Clear()
 
                     For Each strKey In p_alKeys
-                        frmMultipleKeys.lstMultipleKeys.Items.Add(strKey)
+                        frmKeys.lstMultipleKeys.Items.Add(strKey)
                     Next
 
-                    frmMultipleKeys.ChangeHeading()
-                    frmMultipleKeys.lstMultipleKeys.SelectedIndex = 0
-                    frmMultipleKeys.Left = Me.Left + 50
-                    frmMultipleKeys.Top = Me.Top + 50
-                    frmMultipleKeys.Show()
+                    frmKeys.ChangeHeading()
+                    frmKeys.lstMultipleKeys.SelectedIndex = 0
+                    frmKeys.Left = Me.Left + 50
+                    frmKeys.Top = Me.Top + 50
+                    frmKeys.Show()
                 End If
             End If
         Catch ex As Exception

@@ -145,10 +145,7 @@ Public Class frmLog
 
         ' SelectedText is empty when nothing is selected, which leads to the "Nothing to copy."
         ' message.
-        Dim m_strSelectedText As String = String.Empty
-
-        m_strSelectedText = txtLogDetail.SelectedText
-        CopyToClipBoard(m_strSelectedText, "Selected text copied to clipboard.")
+        CopyToClipBoard(txtLogDetail.SelectedText, "Selected text copied to clipboard.")
 
     End Sub
     ''' <summary>
@@ -309,16 +306,16 @@ Public Class frmLog
     ''' </summary>
     Private Sub OpenLogFolder()
 
-        Dim m_objInfoFileName As DirectoryInfo
-        Dim m_strPath As String = String.Empty
+        Dim objFolderInfo As DirectoryInfo
+        Dim strPath As String = String.Empty
 
         Try
             'Retrieve the folder that holds the log file
-            m_objInfoFileName = GetParent(m_strFilePath)
+            objFolderInfo = GetParent(m_strFilePath)
             ' GetParent turns the file path into its folder. The quotes keep a path with spaces as
             ' a single argument to explorer.exe.
-            m_strPath = ControlChars.Quote & m_objInfoFileName.FullName & ControlChars.Quote
-            Shell("explorer.exe " & m_strPath, AppWinStyle.NormalFocus)
+            strPath = ControlChars.Quote & objFolderInfo.FullName & ControlChars.Quote
+            Shell("explorer.exe " & strPath, AppWinStyle.NormalFocus)
         Catch ex As Exception
             ' This also covers an empty path or a path with no parent folder, because both raise
             ' exceptions inside the Try.
@@ -330,13 +327,13 @@ Public Class frmLog
     ''' Sub to open the file in Notepad
     ''' </summary>
     Private Sub OpenInNotepad()
-        Dim m_strPath As String = String.Empty
+        Dim strPath As String = String.Empty
 
         Try
 
             ' The path is quoted so a file path with spaces opens as one file in Notepad.
-            m_strPath = ControlChars.Quote & m_strFilePath & ControlChars.Quote
-            Shell("notepad.exe " & m_strPath, AppWinStyle.NormalFocus)
+            strPath = ControlChars.Quote & m_strFilePath & ControlChars.Quote
+            Shell("notepad.exe " & strPath, AppWinStyle.NormalFocus)
 
         Catch ex As Exception
             MessageBox.Show("There was a problem opening up the file in Notepad.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -347,29 +344,29 @@ Public Class frmLog
     ''' Method called as the form is loaded
     ''' </summary>
     Private Sub LoadForm()
-        Dim m_strLogDetail As String
+        Dim strLogDetail As String
         Try
 
             ' Every branch assigns the log text, including the Catch, so the textbox always gets
             ' either the file contents or an explanation instead of an error dialog.
             If Not String.IsNullOrEmpty(m_strFilePath) Then
                 If File.Exists(m_strFilePath) Then
-                    m_strLogDetail = File.ReadAllText(m_strFilePath)
+                    strLogDetail = File.ReadAllText(m_strFilePath)
                 Else
-                    m_strLogDetail = "Unable to open the log file: " & m_strFilePath & " (does not exist)"
+                    strLogDetail = "Unable to open the log file: " & m_strFilePath & " (does not exist)"
                 End If
 
             Else
-                m_strLogDetail = "Path to log file is empty."
+                strLogDetail = "Path to log file is empty."
             End If
 
         Catch ex As Exception
             ' The full exception text, including the stack trace, is shown in the textbox for
             ' diagnosis.
-            m_strLogDetail = "An error occurred reading the file." & vbNewLine & ex.ToString
+            strLogDetail = "An error occurred reading the file." & vbNewLine & ex.ToString
         End Try
 
-        Me.txtLogDetail.Text = m_strLogDetail
+        Me.txtLogDetail.Text = strLogDetail
     End Sub
     ''' <summary>
     ''' Method called when the user chooses to open the log file in Notepad

@@ -155,15 +155,15 @@ Public Class MainFormTests
             Assert.True(frmMain.btnValidate.Enabled AndAlso frmMain.btnCopy.Enabled)
 
             Dim strValid As String = Nothing
-            Dim strFeature3 As Boolean
+            Dim blnFeature3 As Boolean
             WhileDialogs(Of frmValidateKey)(Sub() frmMain.btnValidate.PerformClick(),
                                             Sub(f)
                                                 strValid = f.lblIsValidVersion.Text
-                                                strFeature3 = f.chkFeature3.Checked AndAlso Not f.chkFeature4.Checked
+                                                blnFeature3 = f.chkFeature3.Checked AndAlso Not f.chkFeature4.Checked
                                                 f.Close()
                                             End Sub)
             Assert.Equal("True", strValid)
-            Assert.True(strFeature3)
+            Assert.True(blnFeature3)
 
             frmMain.btnCopy.PerformClick()
             Assert.Equal(strKey, Clipboard.GetText())

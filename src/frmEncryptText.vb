@@ -221,9 +221,7 @@ Partial Public Class frmEncryptText
 
 #Region "Helper Area"
 	Private Sub LoadToolTips_Enc()
-		Dim objToolTip As ToolTip
 		Dim strEncryptedText As String = String.Empty
-		Dim strEncryptedTextForBtnClearEncryptedTextValue As String = String.Empty
 
 		If txtEncryptedTextEnc.Text.Length > 0 Then
 			strEncryptedText = txtEncryptedTextEnc.Text
@@ -232,8 +230,7 @@ Partial Public Class frmEncryptText
 		End If
 
 
-		objToolTip = tpMain
-		With objToolTip
+		With tpMain
 			.IsBalloon = True
 			.ToolTipIcon = ToolTipIcon.None
 			.ToolTipTitle = String.Empty
@@ -242,15 +239,11 @@ Partial Public Class frmEncryptText
 
 		End With
 
-		objToolTip = Nothing
-
 	End Sub
 	' LoadToolTips_Enc
 	Private Sub LoadToolTips_Dec()
 
-		Dim objToolTip As ToolTip
 		Dim strDecryptedText As String = String.Empty
-		Dim strEncryptedTextForBtnClearencryptedTextValue As String = String.Empty
 
 		If txtDecryptedText.Text.Length > 0 Then
 			strDecryptedText = txtDecryptedText.Text
@@ -267,8 +260,7 @@ Partial Public Class frmEncryptText
 			strDecryptedText = strDecryptedText.Substring(0, 32) + "..."
 		End If
 
-		objToolTip = tpMain
-		With objToolTip
+		With tpMain
 			.IsBalloon = True
 			.ToolTipIcon = ToolTipIcon.None
 			.ToolTipTitle = String.Empty
@@ -276,7 +268,6 @@ Partial Public Class frmEncryptText
 			.SetToolTip(Me.btnCopyDec, "Copy " + strDecryptedText + " to the clipboard.")
 
 		End With
-		objToolTip = Nothing
 
 	End Sub
 	' LoadToolTips_Dec

@@ -216,9 +216,7 @@ Public Class frmExport
         Dim l_blnSuccess As Boolean = False
         Dim l_strRecordSeparator As String = String.Empty
         Dim l_strError As String
-        Dim l_strExportedTo As String
         l_strError = String.Empty
-        l_strExportedTo = String.Empty
 
         Try
             If RecordSeparator = vbTab Then

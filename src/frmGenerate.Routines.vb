@@ -61,9 +61,6 @@ Partial Public Class frmGenerate
 
     Private Sub InitializeVariables()
 
-        Dim P As String = String.Empty
-        Dim strSalt As String = String.Empty
-
         Try
             ' Application.UserAppDataPath has no trailing separator, so one is added before the
             ' log file name. If reading the path throws, the fixed fallback path is used.
@@ -158,8 +155,6 @@ Partial Public Class frmGenerate
 
     Private Sub LoadToolTips()
 
-        Dim strToolTip As String = String.Empty
-
         With Me.tpMain
             .IsBalloon = True
             .ToolTipIcon = ToolTipIcon.None
@@ -221,14 +216,6 @@ Partial Public Class frmGenerate
     End Sub
 
     Private Sub GenerateKey()
-
-        Dim strMessage As String = String.Empty
-        Dim blnSuccess As Boolean = False
-        Dim intNrDaysValid As Integer = -1
-        Dim intNumberOfKeys As Integer = 1
-        Dim intMachineKey As Integer = 0
-        Dim intUnlockCode As Integer = 0
-        Dim strFreeformText As String = String.Empty
 
         Dim objKeySettings As Utility.API.Extension.PGNewKeyProperties
 

@@ -220,7 +220,6 @@ Public Class frmLogExpanded
     Private Sub OpenLogFolder(ByVal p_strFilePath As String)
 
         'opens the folder where the log is located
-        Dim l_intWindowHandle As Integer
         Dim l_dirLogFolder As IO.DirectoryInfo
         Dim l_strPathToLogFolder As String = String.Empty
 
@@ -230,7 +229,7 @@ Public Class frmLogExpanded
             ' The quotes keep a path with spaces as one argument to explorer.exe.
             l_strPathToLogFolder = Chr(34) & l_dirLogFolder.FullName & Chr(34)
 
-            l_intWindowHandle = Shell("explorer.exe " & l_strPathToLogFolder, AppWinStyle.NormalFocus, False)
+            Shell("explorer.exe " & l_strPathToLogFolder, AppWinStyle.NormalFocus, False)
 
 
         Catch ex As Exception
@@ -244,7 +243,6 @@ Public Class frmLogExpanded
     Private Sub OpenInNotepad(ByVal p_strTextToSave As String)
 
         'saves the text to a file and opens it in Notepad
-        Dim l_intWindowHandle As Integer
         Dim l_strFilePath As String = String.Empty
         Dim l_strPathToFile As String = String.Empty
         Dim l_srwWriter As StreamWriter = Nothing
@@ -261,7 +259,7 @@ Public Class frmLogExpanded
             l_srwWriter.Close()
 
             l_strPathToFile = Chr(34) & l_strFilePath & Chr(34)
-            l_intWindowHandle = Shell("notepad.exe " & l_strPathToFile, AppWinStyle.NormalFocus, False)
+            Shell("notepad.exe " & l_strPathToFile, AppWinStyle.NormalFocus, False)
 
         Catch ex As Exception
             'problem

@@ -152,7 +152,6 @@ Public Class frmMultipleKeys
     ''' Selected: 2)". SelectedIndex is zero-based, so one is added.
     ''' </summary>
     Public Sub ChangeHeading()
-        Dim intRowCount As Integer = 0
         Dim strCurrentRowIndex As String = "none"
         Dim strMultiRow As String = String.Empty
 
@@ -233,7 +232,6 @@ Public Class frmMultipleKeys
     End Sub
 
     Private Sub OpenLastExportedFile()
-        Dim blnSuccess As Boolean = False
         Dim strExportedFile As String = String.Empty
         strExportedFile = m_objUIWorkerObject.GetLastExportedFile
         If String.IsNullOrEmpty(strExportedFile) = False Then
@@ -247,8 +245,6 @@ Public Class frmMultipleKeys
     End Sub
 
     Private Sub LoadToolTips()
-        Dim strToolTipTitle As String = String.Empty
-
         With Me.tpMain
             .IsBalloon = True
             .ToolTipIcon = ToolTipIcon.Info

@@ -45,7 +45,6 @@ Public Class frmValidateKey
 
     Private Sub ShowLicenseObjectDetails()
         Dim blnHasFeatureLocking As Boolean = False
-        Dim strValidStatus As String = String.Empty
         lblKey.Text = m_objLicenseObject.Key
         lblDateCreated.Text = m_objLicenseObject.DateCreated.ToShortDateString
         If m_objLicenseObject.Expires Then
@@ -117,20 +116,17 @@ Public Class frmValidateKey
         ' Must stay after the expiry text above: an invalid key overwrites it with "Expired.",
         ' even one that never expires.
         If m_objLicenseObject.IsCurrentlyValid = False Then
-            strValidStatus = "The License Key is Invalid."
             picLicenceValidImage.Image = My.Resources.Resources.reg
-            lblValidStatus.Text = strValidStatus
+            lblValidStatus.Text = "The License Key is Invalid."
             lblValidStatus.ForeColor = Drawing.Color.Red
             lblDateExpires.Text = "Expired."
         ElseIf m_objLicenseObject.Expires = True Then
-            strValidStatus = "Demo License Key."
             picLicenceValidImage.Image = My.Resources.Resources.blue
-            lblValidStatus.Text = strValidStatus
+            lblValidStatus.Text = "Demo License Key."
             lblValidStatus.ForeColor = Drawing.Color.Blue
         Else
-            strValidStatus = "Unlimited License Key."
             picLicenceValidImage.Image = My.Resources.Resources.green
-            lblValidStatus.Text = strValidStatus
+            lblValidStatus.Text = "Unlimited License Key."
             lblValidStatus.ForeColor = Drawing.Color.Green
         End If
 

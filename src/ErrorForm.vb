@@ -9,10 +9,10 @@
 ''' way for the user to identify the issue, thus giving your support team (which is
 ''' you) an easy way to identify the issue.</remarks>
 Public Class ErrorForm
+    Private Const cstr_CUSTOMER_SUPPORT_EMAIL = "support@vendor.example"
     ''' <summary>
     ''' The shell opens this URL in the default browser; it is passed as is.
     ''' </summary>
-    Private Const cstr_CUSTOMER_SUPPORT_EMAIL = "support@vendor.example"
     Private Const cstr_WEB_PAGE = "http://www.vendor.example/help"
 
     Private m_strMessage As String
@@ -264,7 +264,7 @@ Public Class ErrorForm
 
         'Start the email process with any predefined email software; with none, the email is skipped
         Try
-            System.Diagnostics.Process.Start("mailto:support@vendor.example" & strTopPortion.ToString & strBodyPortion.ToString)
+            System.Diagnostics.Process.Start("mailto:" & cstr_CUSTOMER_SUPPORT_EMAIL & strTopPortion.ToString & strBodyPortion.ToString)
         Catch ex As Exception
         End Try
     End Sub

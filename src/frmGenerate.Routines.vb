@@ -501,7 +501,7 @@ Partial Public Class frmGenerate
             If sbMain.Items.Count > 0 Then
                 sbMain.Items(0).Text = p_strText
             End If
-            FormStatusCleaner.Interval = 3000
+            FormStatusCleaner.Interval = mc_intFormStatusCleanUpInterval * 1000
             FormStatusCleaner.Start()
         Catch ex As Exception
         End Try
